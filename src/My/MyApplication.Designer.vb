@@ -16,6 +16,11 @@ Namespace My
             Me.MainForm = Global.WindowsApplication1.Form1
         End Sub
 
+        <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
+        Protected Overrides Sub OnCreateSplashScreen()
+            Me.SplashScreen = Global.Web_Browser.WNSplash
+        End Sub
+
         Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As Global.Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
             My.Forms.Form1.Show()
         End Sub

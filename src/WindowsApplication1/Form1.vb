@@ -207,7 +207,7 @@ Public Class Form1
         ' The setting is written back whether or not deletion was enabled.
         My.Settings.delete = deletefiles 'assing the none user settings back to the users settings
         My.Settings.Save() 'save the users settings - see form.load to see how load the users settings
-        startform.Close()
+        WNSplash.Close()
     End Sub
 
     Private Sub newtabbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles newtabbut.Click
