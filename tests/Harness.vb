@@ -8,7 +8,6 @@ Module Harness
     Function OpenMainWindow() As Form1
         Dim main As Form1 = My.MyProject.Forms.Form1
         main.Show()
-        Pump()
         Return main
     End Function
 
@@ -19,6 +18,49 @@ Module Harness
             Threading.Thread.Sleep(10)
         Loop Until Date.Now > deadline OrElse (until IsNot Nothing AndAlso until())
     End Sub
+
+    Function WritePage(ByVal name As String, ByVal title As String, Optional ByVal body As String = "") As String
+        File.WriteAllText(name, "<html><head><title>" & title & "</title></head><body>" & body & "</body></html>")
+        Return New Uri(Path.GetFullPath(name)).AbsoluteUri
+    End Function
+
+    Function Browser(ByVal main As Form1) As WebBrowser
+        Return CType(main.TabControl11.SelectedTab.Controls(0), WebBrowser)
+    End Function
+
+    Sub WaitForTitle(ByVal main As Form1, ByVal title As String)
+        Pump(Function() main.TabControl11.SelectedTab.Text = title)
+        AreEqual(title, main.TabControl11.SelectedTab.Text, "tab text")
+    End Sub
+
+    ''' <summary>Raises a control's own event (such as "Click" or "DoubleClick") as a user's action does.</summary>
+    Sub Raise(ByVal target As Control, ByVal eventName As String, Optional ByVal e As EventArgs = Nothing)
+        GetType(Control).GetMethod("On" & eventName, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {If(e, EventArgs.Empty)})
+    End Sub
+
+    ''' <summary>
+    ''' Runs action while a timer answers the first dialog it opens: fill gets the dialog to fill in,
+    ''' then the dialog's accept button is pressed. Returns a message box's text, or the caption.
+    ''' </summary>
+    Function Answer(ByVal action As Action, Optional ByVal fill As Action(Of Form) = Nothing) As String
+        Dim before As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
+        Dim message As String = Nothing
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) Not before.Contains(f) AndAlso f.Visible)
+                                   If dialog Is Nothing Then Return
+                                   timer.Stop()
+                                   Dim text As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                   message = If(text Is Nothing, dialog.Text, CStr(text.GetValue(dialog)))
+                                   If fill IsNot Nothing Then fill(dialog)
+                                   If dialog.AcceptButton IsNot Nothing Then dialog.AcceptButton.PerformClick() Else dialog.DialogResult = DialogResult.OK
+                               End Sub
+        timer.Start()
+        action()
+        Pump(Function() message IsNot Nothing)
+        timer.Dispose()
+        Return message
+    End Function
 
     Sub WriteFavorites(ByVal ParamArray favorites()() As String)
         File.WriteAllText(FavoritesFile, "<Favorites>" & String.Concat(favorites.Select(Function(f) _
