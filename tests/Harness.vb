@@ -35,7 +35,7 @@ Module Harness
 
     ''' <summary>Raises a control's own event (such as "Click" or "DoubleClick") as a user's action does.</summary>
     Sub Raise(ByVal target As Control, ByVal eventName As String, Optional ByVal e As EventArgs = Nothing)
-        GetType(Control).GetMethod("On" & eventName, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {If(e, EventArgs.Empty)})
+        target.GetType().GetMethod("On" & eventName, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {If(e, EventArgs.Empty)})
     End Sub
 
     ''' <summary>
