@@ -1,0 +1,59 @@
+Public Class ContextMenuTests
+    ' Rows of the stand-in engine: the title, then the link, then the linked image (20 pixels each).
+    Private Shared ReadOnly OnLink As New Point(10, 30)
+    Private Shared ReadOnly OnImage As New Point(30, 70)
+    Private main As Form1
+    Private two, picture As String
+
+    Private Sub OpenPageAndPress(ByVal where As Point)
+        two = WritePage("two.html", "Two")
+        WritePage("big.html", "Big")
+        Dim image As New Bitmap(2, 2)
+        image.Save("pic.png", Imaging.ImageFormat.Png)
+        picture = New Uri(Path.GetFullPath("pic.png")).AbsoluteUri
+        My.MySettings.Default.FavoritePage = WritePage("page.html", "Page", "<a href=""two.html"">Two</a><a href=""big.html""><img src=""pic.png""></a>")
+        main = OpenMainWindow()
+        WaitForTitle(main, "Page")
+        Raise(Browser(main), "MouseDown", New MouseEventArgs(MouseButtons.Right, 1, where.X, where.Y, 0))
+        main.ContextMenuStrip1.Show(Browser(main), where)
+        Pump()
+    End Sub
+
+    Public Sub LinkOpensInNewTabAndThisTabAndCopies()
+        OpenPageAndPress(OnLink)
+        main.CopyLinkToolStripMenuItem.PerformClick()
+        AreEqual(two, Clipboard.GetText(), "copied link")
+        main.OpenLinkInNewTabToolStripMenuItem1.PerformClick()
+        WaitForTitle(main, "Two")
+        AreEqual(2, main.TabControl11.TabPages.Count, "tabs")
+        main.TabControl11.SelectTab(0)
+        main.OpenLinkInThisTabToolStripMenuItem1.PerformClick()
+        WaitForTitle(main, "Two")
+        AreEqual(two, Browser(main).Url.ToString(), "first tab's page")
+    End Sub
+
+    Public Sub ImageLocationViewAndSave()
+        OpenPageAndPress(OnImage)
+        main.CopyImageLocationToolStripMenuItem.PerformClick()
+        AreEqual(picture, Clipboard.GetText(), "copied image location")
+        Dim target As String = Path.GetFullPath("saved.png")
+        Answer(Sub() main.SaveImageToolStripMenuItem1.PerformClick(), Sub(dialog) AllControls(dialog).OfType(Of ComboBox).First(Function(c) c.Focused).Text = target)
+        Pump(Function() File.Exists(target))
+        AreEqual(True, File.ReadAllBytes("pic.png").SequenceEqual(File.ReadAllBytes(target)), "saved image")
+        main.ViewImageToolStripMenuItem.PerformClick()
+        Pump(Function() Browser(main).Url.ToString() = picture)
+        AreEqual(picture, Browser(main).Url.ToString(), "viewed image")
+    End Sub
+
+    Public Sub CloseCurrentTabKeepsTheLast()
+        OpenPageAndPress(OnLink)
+        main.newtabbut.PerformClick()
+        main.CloseCurrentTabToolStripMenuItem.PerformClick()
+        main.CloseCurrentTabToolStripMenuItem.PerformClick()
+        AreEqual("Page", main.TabControl11.TabPages.Cast(Of TabPage).Single().Text, "the last tab stays")
+    End Sub
+
+    Private Shared Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+End Class
