@@ -12,6 +12,15 @@ Namespace My
             End Get
         End Property
 
+        ' Mono saves a setting that still holds its default as an empty value, and reads that back
+        ' at the next start; so each one is stored as the value it holds.
+        Public Overrides Sub Save()
+            For Each setting As Global.System.Configuration.SettingsProperty In Me.Properties
+                Me(setting.Name) = Me(setting.Name)
+            Next
+            MyBase.Save()
+        End Sub
+
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("")> _
         Public Property Theme() As String
