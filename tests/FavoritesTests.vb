@@ -20,9 +20,7 @@ Public Class FavoritesTests
         WriteFavorites(TwoFolders)
         Dim main As Form1 = OpenMainWindow()
         Dim page As String = WritePage("c.html", "Page C")
-        main.addressbox.Text = page
-        main.gobut.PerformClick()
-        WaitForTitle(main, "Page C")
+        Visit(main, page, "Page C")
         main.ToolStripButton6.PerformClick()
         Dim dialog As AddFavorite = My.MyProject.Forms.AddFavorite
         AreEqual("Page C", dialog.TextBox1.Text, "name")

@@ -33,6 +33,13 @@ Module Harness
         AreEqual(title, main.TabControl11.SelectedTab.Text, "tab text")
     End Sub
 
+    ''' <summary>Types the address into the address box, presses Go and waits for the page's title.</summary>
+    Sub Visit(ByVal main As Form1, ByVal address As String, ByVal title As String)
+        main.addressbox.Text = address
+        main.gobut.PerformClick()
+        WaitForTitle(main, title)
+    End Sub
+
     ''' <summary>Raises a control's own event (such as "Click" or "DoubleClick") as a user's action does.</summary>
     Sub Raise(ByVal target As Control, ByVal eventName As String, Optional ByVal e As EventArgs = Nothing)
         target.GetType().GetMethod("On" & eventName, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {If(e, EventArgs.Empty)})
