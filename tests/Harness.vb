@@ -3,7 +3,12 @@
 ''' its messages, and checks that throw on a mismatch.
 ''' </summary>
 Module Harness
-    Public Const FavoritesFile As String = "C:\Program Files\PELVAVIO Beltanix\PELVAVIO Beltanix Web Browser\Favorites.xml"
+    ''' <summary>The favourites file: Form1's own filename field.</summary>
+    ReadOnly Property FavoritesFile() As String
+        Get
+            Return CStr(GetType(Form1).GetField("filename", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(My.MyProject.Forms.Form1))
+        End Get
+    End Property
 
     Function OpenMainWindow() As Form1
         Dim main As Form1 = My.MyProject.Forms.Form1
