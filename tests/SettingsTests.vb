@@ -27,14 +27,20 @@ Public Class SettingsTests
         AreEqual(Color.AntiqueWhite, main.ToolStrip1.ForeColor, "velvet font colour")
     End Sub
 
-    Public Sub DeleteOnExitTickIsSavedAndRestored()
+    Private Shared Function CacheFolder() As String
+        Return WindowsApplication1.Environment.GetFolderPath(WindowsApplication1.Environment.SpecialFolder.InternetCache)
+    End Function
+
+    Public Sub DeleteOnExitTickEmptiesTheCacheAtClosingAndIsRestored()
         Dim main As Form1 = OpenMainWindow()
         main.DeleteTemporaryInternetFilesOnExitToolStripMenuItem.PerformClick()
         My.MySettings.Default.Reload()
         AreEqual(True, My.MySettings.Default.delete, "saved tick")
-        ' Closing with the tick deletes from Environment's Internet cache folder, which is "" under
-        ' Mono and throws: the next start comes after the window is gone without closing.
-        main.Dispose()
+        Directory.CreateDirectory(Path.Combine(CacheFolder(), "host"))
+        File.WriteAllText(Path.Combine(CacheFolder(), "host", "page.htm"), "")
+        File.WriteAllText(Path.Combine(CacheFolder(), "page.htm"), "")
+        AreEqual("All files and folders deleted successfully.", Answer(Sub() main.Close()), "message")
+        AreEqual(0, Directory.GetFileSystemEntries(CacheFolder()).Length, "entries left in the cache")
         main = OpenMainWindow()
         AreEqual(True, main.DeleteTemporaryInternetFilesOnExitToolStripMenuItem.Checked, "tick at the next start")
         main.DeleteTemporaryInternetFilesOnExitToolStripMenuItem.PerformClick()
@@ -46,7 +52,9 @@ Public Class SettingsTests
         Dim main As Form1 = OpenMainWindow()
         Dim handle As IntPtr = main.Handle
         My.MySettings.Default.WhoNow = "Yahoo"
+        File.WriteAllText(Path.Combine(CacheFolder(), "kept.htm"), "")
         main.Close()
+        AreEqual(True, File.Exists(Path.Combine(CacheFolder(), "kept.htm")), "cache kept without the tick")
         AreEqual(0, UnregisterHotKey(handle, 100) + UnregisterHotKey(handle, 200), "hot keys still held")
         My.MySettings.Default.Reload()
         AreEqual("Yahoo", My.MySettings.Default.WhoNow, "settings saved")

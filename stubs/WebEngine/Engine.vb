@@ -2,8 +2,10 @@
 ''' Stand-in browser engine, not a renderer. Mono's WebBrowser control has no engine here; with
 ''' MONO_BROWSER_ENGINE=webkit it loads "mono-webkit" (emitted from this class by Emitter.vb) and
 ''' drives it through IWebBrowser. This fetches http, https and file pages with System.Net (about:blank
-''' is empty), keeps the page's title, links and images (PageNode), draws each as a row of text in the
-''' control, keeps the history for back and forward, and raises its load events on the UI thread.
+''' is empty), keeps a copy of each http and https page in the Internet cache folder
+''' (stubs/Environment.vb), keeps the page's title, links and images (PageNode), draws each as a row
+''' of text in the control, keeps the history for back and forward, and raises its load events on
+''' the UI thread.
 ''' </summary>
 Public Class Engine
     Private Const RowHeight As Integer = 20
@@ -13,6 +15,9 @@ Public Class Engine
     Private position As Integer = -1
     ' Each load takes a ticket; a load whose ticket is no longer current was stopped or replaced.
     Private ticket As Integer
+    ' Mono's Control.OnEnabledChanged calls Refresh, a reload here, before it raises EnabledChanged:
+    ' whenever a modal dialog disables or enables the window. Such a Refresh is not a reload.
+    Private enabledSeen As Boolean
 
     Public Event LoadStarted As LoadStartedEventHandler
     Public Event LoadCommited As LoadCommitedEventHandler
@@ -22,6 +27,8 @@ Public Class Engine
         host = Control.FromHandle(handle)
         AddHandler host.Paint, AddressOf Draw
         AddHandler host.MouseDown, AddressOf Press
+        enabledSeen = host.Enabled
+        AddHandler host.EnabledChanged, Sub() enabledSeen = host.Enabled
         ' WebBrowser.DocumentTitle is read from the document only once something has asked for it.
         AddHandler CType(host, System.Windows.Forms.WebBrowser).DocumentCompleted, Sub(sender, e) sender.Document.ToString()
         Return True
@@ -70,7 +77,7 @@ Public Class Engine
     End Sub
 
     Public Sub Reload(ByVal options As ReloadOption)
-        If position >= 0 Then Open(history(position), position)
+        If position >= 0 AndAlso host.Enabled = enabledSeen Then Open(history(position), position)
     End Sub
 
     Public Sub [Stop]()
@@ -122,9 +129,19 @@ Public Class Engine
         If address = "about:blank" Then Return ""
         Using client As New WebClient()
             client.Encoding = Text.Encoding.UTF8
-            Return client.DownloadString(address)
+            Dim html As String = client.DownloadString(address)
+            Dim target As New Uri(address)
+            If target.Scheme = Uri.UriSchemeHttp OrElse target.Scheme = Uri.UriSchemeHttps Then Keep(target, html)
+            Return html
         End Using
     End Function
+
+    ''' <summary>Keeps a copy of the page in the Internet cache folder, in a subfolder for its host.</summary>
+    Private Shared Sub Keep(ByVal address As Uri, ByVal html As String)
+        Dim cache As String = WindowsApplication1.Environment.GetFolderPath(WindowsApplication1.Environment.SpecialFolder.InternetCache)
+        Dim folder As IO.DirectoryInfo = IO.Directory.CreateDirectory(IO.Path.Combine(cache, address.Host))
+        IO.File.WriteAllText(IO.Path.Combine(folder.FullName, address.AbsoluteUri.GetHashCode().ToString("x8") & ".htm"), html)
+    End Sub
 
     Private Sub Finish(ByVal mine As Integer, ByVal address As String, ByVal index As Integer, ByVal html As String)
         If mine <> ticket Then Return
