@@ -1,11 +1,10 @@
 Public Class ContextMenuTests
-    ' Rows of the stand-in engine: the title, then the link, then the linked image (20 pixels each).
-    Private Shared ReadOnly OnLink As New Point(10, 30)
-    Private Shared ReadOnly OnImage As New Point(30, 70)
+    ' Rows of the stand-in engine: the title, the link, a second link, then its image.
+    Private Const OnLink As Integer = 1, OnImage As Integer = 3
     Private main As Form1
     Private two, picture As String
 
-    Private Sub OpenPageAndPress(ByVal where As Point)
+    Private Sub OpenPageAndPress(ByVal row As Integer)
         two = WritePage("two.html", "Two")
         WritePage("big.html", "Big")
         Dim image As New Bitmap(2, 2)
@@ -14,6 +13,7 @@ Public Class ContextMenuTests
         My.MySettings.Default.FavoritePage = WritePage("page.html", "Page", "<a href=""two.html"">Two</a><a href=""big.html""><img src=""pic.png""></a>")
         main = OpenMainWindow()
         WaitForTitle(main, "Page")
+        Dim where As Point = RowPoint(main, row)
         Raise(Browser(main), "MouseDown", New MouseEventArgs(MouseButtons.Right, 1, where.X, where.Y, 0))
         main.ContextMenuStrip1.Show(Browser(main), where)
         Pump()

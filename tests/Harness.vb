@@ -45,23 +45,29 @@ Module Harness
         WaitForTitle(main, title)
     End Sub
 
+    ''' <summary>A point in row n of the stand-in engine's page (0 is the title), as high as the browser's font.</summary>
+    Function RowPoint(ByVal main As Form1, ByVal n As Integer) As Point
+        Dim height As Integer = Browser(main).Font.Height
+        Return New Point(30, 4 + n * height + height \ 2)
+    End Function
+
     ''' <summary>Raises a control's own event (such as "Click" or "DoubleClick") as a user's action does.</summary>
     Sub Raise(ByVal target As Control, ByVal eventName As String, Optional ByVal e As EventArgs = Nothing)
         target.GetType().GetMethod("On" & eventName, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {If(e, EventArgs.Empty)})
     End Sub
 
     ''' <summary>
-    ''' Runs action while a timer answers the first dialog it opens: fill gets the dialog to fill in,
-    ''' then the dialog's accept button is pressed. Returns a message box's text, or the caption.
+    ''' Runs action while a timer answers each dialog it opens in turn: fill gets the dialog to fill
+    ''' in, then the dialog's accept button is pressed. Returns the last message box's text, or caption.
     ''' </summary>
     Function Answer(ByVal action As Action, Optional ByVal fill As Action(Of Form) = Nothing) As String
-        Dim before As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
+        Dim seen As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
         Dim message As String = Nothing
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
-                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) Not before.Contains(f) AndAlso f.Visible)
+                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) Not seen.Contains(f) AndAlso f.Visible)
                                    If dialog Is Nothing Then Return
-                                   timer.Stop()
+                                   seen.Add(dialog)
                                    Dim text As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                    message = If(text Is Nothing, dialog.Text, CStr(text.GetValue(dialog)))
                                    If fill IsNot Nothing Then fill(dialog)

@@ -3,12 +3,11 @@
 ''' MONO_BROWSER_ENGINE=webkit it loads "mono-webkit" (emitted from this class by Emitter.vb) and
 ''' drives it through IWebBrowser. This fetches http, https and file pages with System.Net (about:blank
 ''' is empty), keeps a copy of each http and https page in the Internet cache folder
-''' (stubs/Environment.vb), keeps the page's title, links and images (PageNode), draws each as a row
-''' of text in the control, keeps the history for back and forward, and raises its load events on
-''' the UI thread.
+''' (stubs/Environment.vb), keeps the page's title, links and images (PageNode), draws
+''' each as a row of text in the control's font (rows as high as the font, so they follow a zoom),
+''' keeps the history for back and forward, and raises its load events on the UI thread.
 ''' </summary>
 Public Class Engine
-    Private Const RowHeight As Integer = 20
     Private host As Control
     Private page As PageNode
     Private ReadOnly history As New List(Of String)
@@ -16,7 +15,8 @@ Public Class Engine
     ' Each load takes a ticket; a load whose ticket is no longer current was stopped or replaced.
     Private ticket As Integer
     ' Mono's Control.OnEnabledChanged calls Refresh, a reload here, before it raises EnabledChanged:
-    ' whenever a modal dialog disables or enables the window. Such a Refresh is not a reload.
+    ' whenever a modal dialog disables or enables the window. Such a Refresh is not a reload, but Mono
+    ' has dropped its document, so the page as it stands is finished again.
     Private enabledSeen As Boolean
 
     Public Event LoadStarted As LoadStartedEventHandler
@@ -29,6 +29,7 @@ Public Class Engine
         AddHandler host.MouseDown, AddressOf Press
         enabledSeen = host.Enabled
         AddHandler host.EnabledChanged, Sub() enabledSeen = host.Enabled
+        AddHandler host.FontChanged, AddressOf Relayout
         ' WebBrowser.DocumentTitle is read from the document only once something has asked for it.
         AddHandler CType(host, System.Windows.Forms.WebBrowser).DocumentCompleted, Sub(sender, e) sender.Document.ToString()
         Return True
@@ -77,7 +78,9 @@ Public Class Engine
     End Sub
 
     Public Sub Reload(ByVal options As ReloadOption)
-        If position >= 0 AndAlso host.Enabled = enabledSeen Then Open(history(position), position)
+        If position < 0 Then Return
+        Dim address As String = history(position)
+        If host.Enabled = enabledSeen Then Open(address, position) Else Post(Sub() RaiseEvent LoadFinished(Me, New LoadFinishedEventArgs(address)))
     End Sub
 
     Public Sub [Stop]()
@@ -153,8 +156,7 @@ Public Class Engine
         position = index
         RaiseEvent LoadCommited(Me, New LoadCommitedEventArgs(address))
         page = PageNode.Parse(Function() CType(Activator.CreateInstance(Me.GetType().Assembly.GetType("Mono.WebKit.Node")), PageNode), address, html)
-        page.Layout(RowHeight)
-        host.Invalidate()
+        Relayout()
         RaiseEvent LoadFinished(Me, New LoadFinishedEventArgs(address))
     End Sub
 
@@ -164,6 +166,11 @@ Public Class Engine
             If Not host.IsDisposed Then host.BeginInvoke(action)
         Catch ex As InvalidOperationException
         End Try
+    End Sub
+
+    Private Sub Relayout()
+        If page IsNot Nothing Then page.Layout(host.Font.Height)
+        host.Invalidate()
     End Sub
 
     Private Sub Draw(ByVal sender As Object, ByVal e As PaintEventArgs)
