@@ -1,6 +1,6 @@
 Public Class ContextMenuTests
-    ' Rows of the stand-in engine: the title, the link, a second link, then its image.
-    Private Const OnLink As Integer = 1, OnImage As Integer = 3
+    ' Rows of the stand-in engine: the title, the link, a second link, its image, then the text field.
+    Private Const OnLink As Integer = 1, OnImage As Integer = 3, OnField As Integer = 4
     Private main As Form1
     Private two, picture As String
 
@@ -10,7 +10,7 @@ Public Class ContextMenuTests
         Dim image As New Bitmap(2, 2)
         image.Save("pic.png", Imaging.ImageFormat.Png)
         picture = New Uri(Path.GetFullPath("pic.png")).AbsoluteUri
-        My.MySettings.Default.FavoritePage = WritePage("page.html", "Page", "<a href=""two.html"">Two</a><a href=""big.html""><img src=""pic.png""></a>")
+        My.MySettings.Default.FavoritePage = WritePage("page.html", "Page", "<a href=""two.html"">Two</a><a href=""big.html""><img src=""pic.png""></a><input name=""q"">")
         main = OpenMainWindow()
         WaitForTitle(main, "Page")
         Dim where As Point = RowPoint(main, row)
@@ -43,6 +43,14 @@ Public Class ContextMenuTests
         main.ViewImageToolStripMenuItem.PerformClick()
         Pump(Function() Browser(main).Url.ToString() = picture)
         AreEqual(picture, Browser(main).Url.ToString(), "viewed image")
+    End Sub
+
+    Public Sub PasteLinkFillsThePressedField()
+        OpenPageAndPress(OnField)
+        Clipboard.SetText(two)
+        main.PasteLinkToolStripMenuItem.PerformClick()
+        AreEqual(two, Browser(main).Document.GetElementFromPoint(RowPoint(main, OnField)).GetAttribute("value"), "field's value")
+        AreEqual(True, main.Visible, "window still open")
     End Sub
 
     Public Sub CloseCurrentTabKeepsTheLast()

@@ -3,7 +3,7 @@
 ''' MONO_BROWSER_ENGINE=webkit it loads "mono-webkit" (emitted from this class by Emitter.vb) and
 ''' drives it through IWebBrowser. This fetches http, https and file pages with System.Net (about:blank
 ''' is empty), keeps a copy of each http and https page in the Internet cache folder
-''' (stubs/Environment.vb), keeps the page's title, links and images (PageNode), draws
+''' (stubs/Environment.vb), keeps the page's title, links, images and text fields (PageNode), draws
 ''' each as a row of text in the control's font (rows as high as the font, so they follow a zoom),
 ''' keeps the history for back and forward, and raises its load events on the UI thread.
 ''' </summary>
@@ -156,6 +156,7 @@ Public Class Engine
         position = index
         RaiseEvent LoadCommited(Me, New LoadCommitedEventArgs(address))
         page = PageNode.Parse(Function() CType(Activator.CreateInstance(Me.GetType().Assembly.GetType("Mono.WebKit.Node")), PageNode), address, html)
+        page.Changed = AddressOf host.Invalidate
         Relayout()
         RaiseEvent LoadFinished(Me, New LoadFinishedEventArgs(address))
     End Sub

@@ -1,8 +1,9 @@
 ''' <summary>
 ''' Part of the stand-in browser engine (see Engine.vb): the document, or one of its elements. The
-''' document holds a root element whose children are the page's links (a href) and the images
-''' (img src) that stand outside links; an image inside a link is that link's child. Addresses are
-''' made absolute against the page's. Each link and image is laid out as a row of text.
+''' document holds a root element whose children are the page's links (a href), the images
+''' (img src) that stand outside links and the text fields (input, of type text or search, or
+''' none); an image inside a link is that link's child. Addresses are made absolute against the
+''' page's. Each link, image and field is laid out as a row of text; a field's row shows its value.
 ''' </summary>
 Public Class PageNode
     Private ReadOnly attributes As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
@@ -17,6 +18,8 @@ Public Class PageNode
     Public Caption As String
     Public Bounds As Rectangle
     Public ReadOnly Rows As New List(Of PageNode)
+    ''' <summary>On the document: called when an element's attribute is set, to draw the page again.</summary>
+    Public Changed As Action
 
     Public ReadOnly Property Title() As String
         Get
@@ -60,12 +63,18 @@ Public Class PageNode
         Return If(value, "")
     End Function
 
+    Public Sub SetAttribute(ByVal name As String, ByVal value As String)
+        attributes(name) = value
+        If tag = "INPUT" Then Caption = "[field] " & GetAttribute("value")
+        If ownerDocument.Changed IsNot Nothing Then ownerDocument.Changed()
+    End Sub
+
     ''' <summary>The row at the point, in the control's coordinates; elsewhere the root element.</summary>
     Public Function GetElement(ByVal x As Integer, ByVal y As Integer) As IElement
         Return If(Rows.FirstOrDefault(Function(r) r.Bounds.Contains(x, y)), root)
     End Function
 
-    ''' <summary>A press makes the element under it active; on an image inside a link, the link.</summary>
+    ''' <summary>A press makes the element under it (a link, an image or a field) active; on an image inside a link, the link.</summary>
     Public Sub Press(ByVal x As Integer, ByVal y As Integer)
         pressed = GetElement(x, y)
         If pressed.parentNode IsNot root AndAlso pressed.parentNode IsNot Nothing Then pressed = pressed.parentNode
@@ -84,7 +93,7 @@ Public Class PageNode
         document.titleText = WebUtility.HtmlDecode(Regex.Match(html, "<title[^>]*>(.*?)</title>", RegexOptions.IgnoreCase Or RegexOptions.Singleline).Groups(1).Value).Trim()
         document.root = document.Append(document, make(), "HTML", Nothing, address)
         document.pressed = document.root
-        For Each found As Match In Regex.Matches(html, "<a\b([^>]*)>(.*?)</a>|<img\b([^>]*)>", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+        For Each found As Match In Regex.Matches(html, "<a\b([^>]*)>(.*?)</a>|<img\b([^>]*)>|<input\b([^>]*)>", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             If found.Groups(1).Success Then
                 Dim link As PageNode = document.Append(document.root, make(), "A", found.Groups(1).Value, address)
                 Dim text As String = WebUtility.HtmlDecode(Regex.Replace(found.Groups(2).Value, "<[^>]*>", "")).Trim()
@@ -93,8 +102,11 @@ Public Class PageNode
                 For Each image As Match In Regex.Matches(found.Groups(2).Value, "<img\b([^>]*)>", RegexOptions.IgnoreCase)
                     document.Rows.Add(document.Append(link, make(), "IMG", image.Groups(1).Value, address))
                 Next
-            Else
+            ElseIf found.Groups(3).Success Then
                 document.Rows.Add(document.Append(document.root, make(), "IMG", found.Groups(3).Value, address))
+            Else
+                Dim field As PageNode = document.Append(document.root, make(), "INPUT", found.Groups(4).Value, address)
+                If {"", "text", "search"}.Contains(field.GetAttribute("type").ToLower()) Then document.Rows.Add(field) Else document.root.children.Remove(field)
             End If
         Next
         Return document
@@ -116,6 +128,7 @@ Public Class PageNode
             Next
         End If
         If tag = "IMG" Then child.Caption = "[image] " & child.GetAttribute("src")
+        If tag = "INPUT" Then child.Caption = "[field] " & child.GetAttribute("value")
         Return child
     End Function
 End Class
