@@ -3,7 +3,8 @@
 ' NotSupportedException, as there is no mshtml. In namespace WindowsApplication1 this class is found
 ' before System.Windows.Forms.HtmlElement, so Form1's Ele field gets it unchanged. It wraps the
 ' element and passes on the members Form1 calls; the DOM object's value is the element's "value"
-' attribute, which the engine sets.
+' attribute, which the engine sets. Mono wraps even a missing first child; here, as under .NET, an
+' element with no child has FirstChild Nothing.
 Namespace WindowsApplication1
     Friend Class HtmlElement
         Private ReadOnly element As System.Windows.Forms.HtmlElement
@@ -24,7 +25,8 @@ Namespace WindowsApplication1
 
         Public ReadOnly Property FirstChild() As System.Windows.Forms.HtmlElement
             Get
-                Return element.FirstChild
+                Dim child As System.Windows.Forms.HtmlElement = element.FirstChild
+                Return If(GetType(System.Windows.Forms.HtmlElement).GetField("element", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).GetValue(child) Is Nothing, Nothing, child)
             End Get
         End Property
 

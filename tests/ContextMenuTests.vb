@@ -9,11 +9,16 @@ Public Class ContextMenuTests
         WritePage("big.html", "Big")
         Dim image As New Bitmap(2, 2)
         image.Save("pic.png", Imaging.ImageFormat.Png)
-        picture = New Uri(Path.GetFullPath("pic.png")).AbsoluteUri
-        My.MySettings.Default.FavoritePage = WritePage("page.html", "Page", "<a href=""two.html"">Two</a><a href=""big.html""><img src=""pic.png""></a><input name=""q"">")
+        ' The image comes over HTTP from a server that takes 300 ms to answer.
+        picture = ServeSlowly(File.ReadAllBytes("pic.png"), 300)
+        My.MySettings.Default.FavoritePage = WritePage("page.html", "Page", "<a href=""two.html"">Two</a><a href=""big.html""><img src=""" & picture & """></a><input name=""q"">")
         main = OpenMainWindow()
         WaitForTitle(main, "Page")
+        ' The window stands away from the screen's origin, and the pointer is on the row.
+        main.Bounds = New Rectangle(400, 400, 600, 400)
+        Pump()
         Dim where As Point = RowPoint(main, row)
+        Cursor.Position = Browser(main).PointToScreen(where)
         Raise(Browser(main), "MouseDown", New MouseEventArgs(MouseButtons.Right, 1, where.X, where.Y, 0))
         main.ContextMenuStrip1.Show(Browser(main), where)
         Pump()
@@ -51,6 +56,28 @@ Public Class ContextMenuTests
         main.PasteLinkToolStripMenuItem.PerformClick()
         AreEqual(two, Browser(main).Document.GetElementFromPoint(RowPoint(main, OnField)).GetAttribute("value"), "field's value")
         AreEqual(True, main.Visible, "window still open")
+    End Sub
+
+    Public Sub LinkAndImageItemsOnAFieldChangeNothing()
+        OpenPageAndPress(OnField)
+        Clipboard.SetText("kept")
+        main.CopyLinkToolStripMenuItem.PerformClick()
+        main.CopyImageLocationToolStripMenuItem.PerformClick()
+        AreEqual("kept", Clipboard.GetText(), "clipboard")
+        main.ViewImageToolStripMenuItem.PerformClick()
+        ' Mono's save dialog opens again in its last folder, which is gone, else on the desktop.
+        Directory.CreateDirectory(System.Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop))
+        AreEqual("File cannot be saved, navigate to page containing image and try again", Answer(Sub() main.SaveImageToolStripMenuItem1.PerformClick(), Sub(dialog) AllControls(dialog).OfType(Of ComboBox).Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).ToList().ForEach(Sub(c) c.Text = Path.GetFullPath("none.png"))), "Save image")
+        Pump()
+        AreEqual("Page", main.TabControl11.SelectedTab.Text, "page after View image")
+    End Sub
+
+    Public Sub MenuBeforeAnyPageHasLoadedClosesAgain()
+        My.MySettings.Default.FavoritePage = ServeSlowly({}, 10000)
+        main = OpenMainWindow()
+        main.ContextMenuStrip1.Show(Browser(main), New Point(30, 30))
+        Pump()
+        AreEqual(False, main.ContextMenuStrip1.Visible, "menu before the page has loaded")
     End Sub
 
     Public Sub CloseCurrentTabKeepsTheLast()

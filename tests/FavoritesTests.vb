@@ -42,7 +42,8 @@ Public Class FavoritesTests
 
     Public Sub DoubleClickOpensAFavoriteButNotAFolder()
         Dim page As String = WritePage("a.html", "Page A")
-        WriteFavorites({page, "Page A", "News"})
+        ' The file holds the address's ampersand escaped, as the program saves it.
+        WriteFavorites({page & "?a=1&amp;b=2", "Page A", "News"})
         Dim main As Form1 = OpenMainWindow()
         main.ToolStripButton5.PerformClick()
         Dim folder As TreeNode = main.FavTreeView.Nodes("News")
@@ -51,6 +52,7 @@ Public Class FavoritesTests
         main.FavTreeView.SelectedNode = folder.Nodes(0)
         Raise(main.FavTreeView, "NodeMouseDoubleClick", New TreeNodeMouseClickEventArgs(folder.Nodes(0), MouseButtons.Left, 2, 0, 0))
         WaitForTitle(main, "Page A")
+        AreEqual(page & "?a=1&b=2", Browser(main).Url.ToString(), "opened address")
         AreEqual(False, main.FavPanel.Visible, "panel after opening")
     End Sub
 

@@ -80,7 +80,26 @@ Module Harness
         Return message
     End Function
 
+    ''' <summary>Serves body over HTTP on this machine, each answer after delay milliseconds; returns its address.</summary>
+    Function ServeSlowly(ByVal body As Byte(), ByVal delay As Integer) As String
+        Dim server As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        server.Start()
+        Dim serving As New Threading.Thread(Sub()
+                                                Do
+                                                    Using client As Net.Sockets.TcpClient = server.AcceptTcpClient(), stream As Stream = client.GetStream()
+                                                        stream.Read(New Byte(8191) {}, 0, 8192)
+                                                        Threading.Thread.Sleep(delay)
+                                                        Dim head As Byte() = Text.Encoding.ASCII.GetBytes("HTTP/1.0 200 OK" & vbCrLf & "Content-Length: " & body.Length & vbCrLf & vbCrLf)
+                                                        stream.Write(head.Concat(body).ToArray(), 0, head.Length + body.Length)
+                                                    End Using
+                                                Loop
+                                            End Sub) With {.IsBackground = True}
+        serving.Start()
+        Return "http://127.0.0.1:" & CType(server.LocalEndpoint, Net.IPEndPoint).Port & "/"
+    End Function
+
     Sub WriteFavorites(ByVal ParamArray favorites()() As String)
+        Directory.CreateDirectory(Path.GetDirectoryName(FavoritesFile))
         File.WriteAllText(FavoritesFile, "<Favorites>" & String.Concat(favorites.Select(Function(f) _
             "<Favorite><WebPage>" & f(0) & "</WebPage><WebPageTitle>" & f(1) & "</WebPageTitle><WebPageFolder>" & f(2) & "</WebPageFolder></Favorite>")) & "</Favorites>")
     End Sub

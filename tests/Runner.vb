@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Runs every public Sub of the classes named ...Tests on this one thread, the thread that owns
-''' the forms, each in a fresh working folder (where the favourites file lands) with the settings
-''' reset, and ends with the line "N passed, N failed".
+''' the forms, each in a fresh working folder, also the user's application-data folder (where the
+''' favourites file lands), with the settings reset, and ends with the line "N passed, N failed".
 ''' </summary>
 Module Runner
     Function Main() As Integer
@@ -13,6 +13,7 @@ Module Runner
                 Dim work As String = Path.Combine(Path.GetTempPath(), "browser-test-" & Guid.NewGuid().ToString("N"))
                 Directory.CreateDirectory(work)
                 Directory.SetCurrentDirectory(work)
+                System.Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", work)
                 My.MySettings.Default.Reset()
                 Try
                     m.Invoke(Activator.CreateInstance(t), Nothing)

@@ -43,8 +43,9 @@ Public Class AddFavorite
         Me.Close()
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
-        combo = CType(ComboBox1.SelectedItem, String)
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged, ComboBox1.TextChanged
+        ' A folder typed into the box counts as well as one picked from the list.
+        combo = ComboBox1.Text
         combo = combo
     End Sub
 

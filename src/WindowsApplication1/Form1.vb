@@ -25,9 +25,10 @@ Public Class Form1
     Public title As String
     Dim aa As String
     ''' <summary>
-    ''' Every favourites read, write and delete uses this one path.
+    ''' Every favourites read, write and delete uses this one path, in the user's own application
+    ''' data folder, which a user without administrator rights may write.
     ''' </summary>
-    Dim filename As String = "C:\Program Files\PELVAVIO Beltanix\PELVAVIO Beltanix Web Browser\Favorites.xml"
+    Dim filename As String = Path.Combine(System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData), "PELVAVIO Beltanix", "PELVAVIO Beltanix Web Browser", "Favorites.xml")
     ''' <summary>
     ''' When True, the folder named exactly "Hidden" and its favourites are left out of the tree.
     ''' </summary>
@@ -241,7 +242,7 @@ Public Class Form1
         ' is decremented to keep it matching the count.
         If Me.TabControl11.TabPages.Count = 1 Then
         Else
-            Me.TabControl11.TabPages.RemoveAt(Me.TabControl11.SelectedIndex)
+            Me.TabControl11.SelectedTab.Dispose()
             Me.TabControl11.SelectTab(TabControl11.TabPages.Count - 1)
             q = q - 1
 
@@ -255,7 +256,7 @@ Public Class Form1
     Private Sub DeleteTabToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteTabToolStripMenuItem2.Click
         If Me.TabControl11.TabPages.Count = 1 Then
         Else
-            Me.TabControl11.TabPages.RemoveAt(Me.TabControl11.SelectedIndex)
+            Me.TabControl11.SelectedTab.Dispose()
             Me.TabControl11.SelectTab(TabControl11.TabPages.Count - 1)
             q = q - 1
         End If
@@ -292,7 +293,7 @@ Public Class Form1
             MsgBox("You must enter something in the searchbox before pressing the search button", MsgBoxStyle.Critical)
         Else
             Dim wb As WebBrowser = DirectCast(TabControl11.SelectedTab.Controls.Item(0), WebBrowser)
-            wb.Navigate(searchpro & searchbox.Text & searchproend)
+            wb.Navigate(searchpro & Uri.EscapeDataString(searchbox.Text) & searchproend)
             ' The provider is saved only when a search is made, not when the selection changes.
             My.Settings.WhoNow = SearchProvider.SelectedItem
             My.Settings.Save()
@@ -544,7 +545,8 @@ Public Class Form1
 
         doc.AppendChild(memos_node) 'add the branch node to the root node
         ' The whole file at filename is rewritten from _favs. Entries not in the list are not
-        ' kept.
+        ' kept. Its folder is created on the first save.
+        Directory.CreateDirectory(Path.GetDirectoryName(filename))
         doc.Save(filename)
         Return doc.InnerXml 'willl use this to write alll data into the file
     End Function
@@ -789,6 +791,8 @@ Public Class Form1
             Dim testCounting2 As Integer = webaddress.Count
             Dim webaddress2 As Integer = webaddress.Count - 10
             webaddress = webaddress.Remove(webaddress2, 10)
+            ' The element's text is still escaped as XML (an ampersand reads "&amp;"), so it is decoded.
+            webaddress = System.Net.WebUtility.HtmlDecode(webaddress)
             DirectCast(TabControl11.SelectedTab.Controls.Item(0), WebBrowser).Navigate(webaddress)
             FavPanel.Hide()
             FavToolStrip.Hide()
@@ -833,19 +837,22 @@ Public Class Form1
             strFolder = tempstring.Remove(0, 10)
             doc = New XDocument
             doc = XDocument.Load(filename)
-            ' This loop never exits normally. It ends when FirstOrDefault finds no more favourites
-            ' in the folder, Remove is called on Nothing and throws, and the Catch then shows the
-            ' completion message. The file is saved after each removal, so every deleted favourite
-            ' is already on disk. The same message appears for an empty folder or when no node is
-            ' selected.
+            ' The loop ends when FirstOrDefault finds no more favourites in the folder. The file is
+            ' saved after each removal, so every deleted favourite is already on disk. A missing or
+            ' unwritable file, no selected node, or a node that is no folder (Remove on Nothing
+            ' before anything was removed) throws into the Catch.
+            Dim removed As Integer = 0
             While (1)
                 Dim query = (From xe In doc.Descendants("Favorite") _
                             Where xe.<WebPageFolder>.Value = strFolder).FirstOrDefault
+                If query Is Nothing AndAlso removed > 0 Then Exit While
                 query.Remove()
+                removed = removed + 1
                 doc.Save(filename)
             End While
-        Catch
             MsgBox("Folder and contents deleted", MsgBoxStyle.Critical, "Complete")
+        Catch
+            MsgBox("Folder not found", MsgBoxStyle.Critical, "Error")
         End Try
         ' cleanup sits outside the Try, so it runs however the loop ended.
         cleanup()
@@ -879,7 +886,13 @@ Public Class Form1
     End Sub
 
     Private Sub ContextMenuStrip1_Opened(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContextMenuStrip1.Opened
-        MousePoint = System.Windows.Forms.Control.MousePosition
+        ' The pointer's screen position is turned into the browser's own coordinates for the lookup.
+        MousePoint = DirectCast(TabControl11.SelectedTab.Controls.Item(0), WebBrowser).PointToClient(System.Windows.Forms.Control.MousePosition)
+        ' Before any page has finished loading there is no document to act on, so the menu closes.
+        If CurrentDocument Is Nothing Then
+            ContextMenuStrip1.Close()
+            Exit Sub
+        End If
         ' Ele is replaced by the document's active element. The link and image items all act on
         ' whatever element was stored when the menu last opened.
         Ele = CurrentDocument.GetElementFromPoint(MousePoint)
@@ -920,7 +933,8 @@ Public Class Form1
     End Sub
 
     Private Sub CopyLinkToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyLinkToolStripMenuItem.Click
-        Clipboard.SetText(Ele.GetAttribute("href"))
+        ' An element that is no link has no address to copy, and the clipboard takes no empty text.
+        If Ele.GetAttribute("href") <> "" Then Clipboard.SetText(Ele.GetAttribute("href"))
     End Sub
 
     Private Sub SaveImageToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveImageToolStripMenuItem1.Click
@@ -928,8 +942,8 @@ Public Class Form1
         'store the image location thenstore it in a new varialbe
         Dim ImageLocation As String
         ' The image is taken from the first child of the stored element, so this only finds an
-        ' image placed first inside that element.
-        ImageLocation = Ele.FirstChild.GetAttribute("src")
+        ' image placed first inside that element. With no child, ImageLocation stays empty.
+        If Ele.FirstChild IsNot Nothing Then ImageLocation = Ele.FirstChild.GetAttribute("src")
 
         Dim save As New SaveFileDialog()
         'open dialog box by selecting filename
@@ -948,9 +962,9 @@ Public Class Form1
                 MsgBox("File cannot be saved, navigate to page containing image and try again", MsgBoxStyle.Information, "Error")
             Else ' save the picture
 
-                ' The arguments are: no user name or password, show progress UI, a 100 millisecond
+                ' The arguments are: no user name or password, show progress UI, a 100 second
                 ' connection timeout, and overwrite the file the user already agreed to replace.
-                My.Computer.Network.DownloadFile(ImageLocation, FileName, "", "", True, 100, True)
+                My.Computer.Network.DownloadFile(ImageLocation, FileName, "", "", True, 100000, True)
 
             End If
 
@@ -960,18 +974,18 @@ Public Class Form1
     End Sub
 
     Private Sub CopyImageLocationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyImageLocationToolStripMenuItem.Click
-        Clipboard.SetText(Ele.FirstChild.GetAttribute("src"))
+        If Ele.FirstChild IsNot Nothing AndAlso Ele.FirstChild.GetAttribute("src") <> "" Then Clipboard.SetText(Ele.FirstChild.GetAttribute("src"))
     End Sub
 
     Private Sub ViewImageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewImageToolStripMenuItem.Click
-        DirectCast(TabControl11.SelectedTab.Controls.Item(0), WebBrowser).Navigate(Ele.FirstChild.GetAttribute("src"))
+        If Ele.FirstChild IsNot Nothing Then DirectCast(TabControl11.SelectedTab.Controls.Item(0), WebBrowser).Navigate(Ele.FirstChild.GetAttribute("src"))
     End Sub
 
     Private Sub CloseCurrentTabToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseCurrentTabToolStripMenuItem.Click
         Try
             If Me.TabControl11.TabPages.Count = 1 Then
             Else
-                Me.TabControl11.TabPages.RemoveAt(Me.TabControl11.SelectedIndex)
+                Me.TabControl11.SelectedTab.Dispose()
                 Me.TabControl11.SelectTab(TabControl11.TabPages.Count - 1)
                 q = q - 1
             End If

@@ -88,7 +88,7 @@ Public Class Engine
     End Sub
 
     Public Sub Resize(ByVal width As Integer, ByVal height As Integer)
-        host.Invalidate()
+        Relayout()
     End Sub
 
     Public Sub Activate()
@@ -170,7 +170,7 @@ Public Class Engine
     End Sub
 
     Private Sub Relayout()
-        If page IsNot Nothing Then page.Layout(host.Font.Height)
+        If page IsNot Nothing Then page.Layout(host.Font.Height, host.ClientRectangle)
         host.Invalidate()
     End Sub
 

@@ -15,6 +15,7 @@ Public Class PageNode
     Private address As String
     Private titleText As String = ""
     Private tag As String
+    Private view As Rectangle
     Public Caption As String
     Public Bounds As Rectangle
     Public ReadOnly Rows As New List(Of PageNode)
@@ -69,8 +70,9 @@ Public Class PageNode
         If ownerDocument.Changed IsNot Nothing Then ownerDocument.Changed()
     End Sub
 
-    ''' <summary>The row at the point, in the control's coordinates; elsewhere the root element.</summary>
+    ''' <summary>The row at the point, in the control's coordinates; elsewhere in the control the root element, outside it nothing.</summary>
     Public Function GetElement(ByVal x As Integer, ByVal y As Integer) As IElement
+        If Not view.Contains(x, y) Then Return Nothing
         Return If(Rows.FirstOrDefault(Function(r) r.Bounds.Contains(x, y)), root)
     End Function
 
@@ -80,7 +82,8 @@ Public Class PageNode
         If pressed.parentNode IsNot root AndAlso pressed.parentNode IsNot Nothing Then pressed = pressed.parentNode
     End Sub
 
-    Public Sub Layout(ByVal rowHeight As Integer)
+    Public Sub Layout(ByVal rowHeight As Integer, ByVal view As Rectangle)
+        Me.view = view
         For i As Integer = 0 To Rows.Count - 1
             Rows(i).Bounds = New Rectangle(If(Rows(i).parentNode Is root, 4, 24), 4 + (i + 1) * rowHeight, 2000, rowHeight)
         Next
