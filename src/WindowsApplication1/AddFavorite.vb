@@ -5,7 +5,7 @@ Public Class AddFavorite
     Dim userin As String
     Private Sub AddFavorite_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' The selected tab's first control must be a WebBrowser, or the cast throws.
-        Form1.title = CType(Form1.TabControl11.SelectedTab.Controls(0), WebBrowser).DocumentTitle.ToString
+        Form1.title = CType(Form1.TabControl11.SelectedTab.Controls(0), WebBrowser).DocumentTitle
         ' Setting the text raises TextChanged, which fills favtitle even if the user never edits
         ' the name.
         TextBox1.Text = Form1.title
@@ -46,7 +46,6 @@ Public Class AddFavorite
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged, ComboBox1.TextChanged
         ' A folder typed into the box counts as well as one picked from the list.
         combo = ComboBox1.Text
-        combo = combo
     End Sub
 
     Private Sub NewFolderBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewFolderBtn.Click

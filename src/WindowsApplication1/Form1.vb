@@ -63,9 +63,7 @@ Public Class Form1
     ''' </summary>
     Protected Overrides Sub WndProc(ByRef m As Message) 'override wndproc to intercept hotkeys
         If m.Msg = WM_HOTKEY Then
-            Dim tmpHotKey1 As IntPtr = m.WParam
-            Dim tmpHotKey As String = tmpHotKey1.ToString 'convert the hotkey id into a string I can compare
-            Select Case tmpHotKey
+            Select Case m.WParam.ToString 'convert the hotkey id into a string I can compare
                 Case "100"
                     hidden = False
                     FavTreeView.Nodes.Clear()
@@ -403,11 +401,9 @@ Public Class Form1
 
     Private Sub ToolStripMenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem8.Click
 
-        Dim objActiveX As Object
         Dim objActiveXinst As Object
 
         Try
-            objActiveX = Nothing
             objActiveXinst = DirectCast(TabControl11.SelectedTab.Controls.Item(0), WebBrowser).ActiveXInstance
             ' ExecWB is late bound on the ActiveX object. Any failure, such as no document yet, is
             ' swallowed and the zoom stays unchanged.
@@ -419,11 +415,9 @@ Public Class Form1
     End Sub
 
     Private Sub ToolStripMenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem9.Click
-        Dim objActiveX As Object
         Dim objActiveXinst As Object
 
         Try
-            objActiveX = Nothing
             objActiveXinst = DirectCast(TabControl11.SelectedTab.Controls.Item(0), WebBrowser).ActiveXInstance
             objActiveXinst.ExecWB(Exec.OLECMDID_OPTICAL_ZOOM, ExecOpt.OLECMDEXECOPT_PROMPTUSER, 75, IntPtr.Zero)
 
@@ -433,11 +427,9 @@ Public Class Form1
     End Sub
 
     Private Sub ToolStripMenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem10.Click
-        Dim objActiveX As Object
         Dim objActiveXinst As Object
 
         Try
-            objActiveX = Nothing
             objActiveXinst = DirectCast(TabControl11.SelectedTab.Controls.Item(0), WebBrowser).ActiveXInstance
             objActiveXinst.ExecWB(Exec.OLECMDID_OPTICAL_ZOOM, ExecOpt.OLECMDEXECOPT_PROMPTUSER, 100, IntPtr.Zero)
 
@@ -447,11 +439,9 @@ Public Class Form1
     End Sub
 
     Private Sub ToolStripMenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem11.Click
-        Dim objActiveX As Object
         Dim objActiveXinst As Object
 
         Try
-            objActiveX = Nothing
             objActiveXinst = DirectCast(TabControl11.SelectedTab.Controls.Item(0), WebBrowser).ActiveXInstance
             objActiveXinst.ExecWB(Exec.OLECMDID_OPTICAL_ZOOM, ExecOpt.OLECMDEXECOPT_PROMPTUSER, 125, IntPtr.Zero)
         Catch ex As Exception
@@ -459,11 +449,9 @@ Public Class Form1
     End Sub
 
     Private Sub ToolStripMenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem12.Click
-        Dim objActiveX As Object
         Dim objActiveXinst As Object
 
         Try
-            objActiveX = Nothing
             objActiveXinst = DirectCast(TabControl11.SelectedTab.Controls.Item(0), WebBrowser).ActiveXInstance
             objActiveXinst.ExecWB(Exec.OLECMDID_OPTICAL_ZOOM, ExecOpt.OLECMDEXECOPT_PROMPTUSER, 150, IntPtr.Zero)
         Catch ex As Exception
@@ -471,11 +459,9 @@ Public Class Form1
     End Sub
 
     Private Sub ToolStripMenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem13.Click
-        Dim objActiveX As Object
         Dim objActiveXinst As Object
 
         Try
-            objActiveX = Nothing
             objActiveXinst = DirectCast(TabControl11.SelectedTab.Controls.Item(0), WebBrowser).ActiveXInstance
             objActiveXinst.ExecWB(Exec.OLECMDID_OPTICAL_ZOOM, ExecOpt.OLECMDEXECOPT_PROMPTUSER, 200, IntPtr.Zero)
 
@@ -495,11 +481,9 @@ Public Class Form1
         ' CInt rounds "12.6" to 13. After the empty-input message, execution continues with 0.
         zoomlevel = CInt(Val(myString)) 'convert my string into a number
 
-        Dim objActiveX As Object
         Dim objActiveXinst As Object
 
         Try
-            objActiveX = Nothing
             objActiveXinst = DirectCast(TabControl11.SelectedTab.Controls.Item(0), WebBrowser).ActiveXInstance
             objActiveXinst.ExecWB(Exec.OLECMDID_OPTICAL_ZOOM, ExecOpt.OLECMDEXECOPT_PROMPTUSER, zoomlevel, IntPtr.Zero)
 
@@ -768,15 +752,12 @@ Public Class Form1
         Try
             Dim strTitle As String
             Dim tempstring As String
-            Dim doc As XDocument = New XDocument
+            Dim doc As XDocument
             tempstring = FavTreeView.SelectedNode.ToString()
-            Dim count As Integer = tempstring.Count
             ' TreeNode.ToString returns "TreeNode: " followed by the node text, and that prefix is
             ' 10 characters, so removing them leaves the title. For example, "TreeNode: News"
             ' becomes "News".
             strTitle = tempstring.Remove(0, 10)
-            tempstring = strTitle
-            Dim count2 As Integer = tempstring.Count
 
             doc = XDocument.Load(filename)
             ' Only the first favourite with a matching title is used. Favourites that share a
@@ -786,9 +767,7 @@ Public Class Form1
 
             Dim webaddress As String
             webaddress = query.DescendantNodes.First.ToString()
-            Dim testCounting As Integer = webaddress.Count
             webaddress = webaddress.Remove(0, 9)
-            Dim testCounting2 As Integer = webaddress.Count
             Dim webaddress2 As Integer = webaddress.Count - 10
             webaddress = webaddress.Remove(webaddress2, 10)
             ' The element's text is still escaped as XML (an ampersand reads "&amp;"), so it is decoded.
@@ -810,11 +789,9 @@ Public Class Form1
             Dim doc As XDocument
             Dim strTitle As String
             tempstring = FavTreeView.SelectedNode.ToString()
-            Dim count As Integer = tempstring.Count
             ' This strips the same 10 character "TreeNode: " prefix. If no favourite has this
             ' title, query is Nothing, Remove throws, and the Catch reports "Favorite not found".
             strTitle = tempstring.Remove(0, 10)
-            doc = New XDocument
             doc = XDocument.Load(filename)
             Dim query = (From xe In doc.Descendants("Favorite") _
                         Where xe.<WebPageTitle>.Value = strTitle).FirstOrDefault
@@ -833,16 +810,14 @@ Public Class Form1
             Dim doc As XDocument
             Dim strFolder As String
             tempstring = FavTreeView.SelectedNode.ToString()
-            Dim count As Integer = tempstring.Count
             strFolder = tempstring.Remove(0, 10)
-            doc = New XDocument
             doc = XDocument.Load(filename)
             ' The loop ends when FirstOrDefault finds no more favourites in the folder. The file is
             ' saved after each removal, so every deleted favourite is already on disk. A missing or
             ' unwritable file, no selected node, or a node that is no folder (Remove on Nothing
             ' before anything was removed) throws into the Catch.
             Dim removed As Integer = 0
-            While (1)
+            While True
                 Dim query = (From xe In doc.Descendants("Favorite") _
                             Where xe.<WebPageFolder>.Value = strFolder).FirstOrDefault
                 If query Is Nothing AndAlso removed > 0 Then Exit While
@@ -905,19 +880,15 @@ Public Class Form1
         newtab()
 
         str = Ele.GetAttribute("href")
-        Dim teststr As String
-        teststr = str
-        DirectCast(TabControl11.SelectedTab.Controls.Item(0), WebBrowser).Navigate(teststr)
+        DirectCast(TabControl11.SelectedTab.Controls.Item(0), WebBrowser).Navigate(str)
         TabControl11.ShowToolTips = True
         TabControl11.SelectedTab.ToolTipText = "Triple Click to Close"
     End Sub
 
     Private Sub OpenLinkInThisTabToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenLinkInThisTabToolStripMenuItem1.Click
         Dim str As String
-        str = Ele.GetAttribute("href").ToString
-        Dim teststr As String
-        teststr = str
-        DirectCast(TabControl11.SelectedTab.Controls.Item(0), WebBrowser).Navigate(teststr)
+        str = Ele.GetAttribute("href")
+        DirectCast(TabControl11.SelectedTab.Controls.Item(0), WebBrowser).Navigate(str)
         TabControl11.ShowToolTips = True
         TabControl11.SelectedTab.ToolTipText = "Triple Click to Close"
     End Sub
