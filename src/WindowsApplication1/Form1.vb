@@ -10,12 +10,13 @@ Public Class Form1
     Dim favoritepage As String
     Public _favs As New List(Of Favorites)
     ''' <summary>
-    ''' q is always one more than the number of tab pages. Adding a tab uses q - 1 as the new page's
-    ''' index and increments q, and removing a tab decrements it. For example, with two tabs q is 3,
-    ''' the new tab lands at index 2, and q becomes 4.
+    ''' nextTabNumber is always one more than the number of tab pages. Adding a tab uses
+    ''' nextTabNumber - 1 as the new page's index and increments nextTabNumber, and removing a tab
+    ''' decrements it. For example, with two tabs nextTabNumber is 3, the new tab lands at index 2,
+    ''' and nextTabNumber becomes 4.
     ''' </summary>
-    Private q As Integer = 1
-    Dim searchpro As String 'holds where in the bookmark file we pare
+    Private nextTabNumber As Integer = 1
+    Dim searchpro As String 'holds the search address that goes before the search text
     Dim searchproend As String
     Dim TABTEXT As String
     Dim inNewWindow As Boolean = False
@@ -97,16 +98,16 @@ Public Class Form1
         ' Index 0 is "Bing" in the designer list. Selecting it fires SelectedIndexChanged, so
         ' searchpro and searchproend have values before any saved provider is restored.
         SearchProvider.SelectedIndex = 0
-        TabControl11.TabPages.Add(q, "Tab " & q)
-        ' SelectTab works by index here. q - 1 equals the index of the page just added only while
-        ' q matches TabPages.Count + 1.
-        TabControl11.SelectTab(q - 1)
+        TabControl11.TabPages.Add(nextTabNumber, "Tab " & nextTabNumber)
+        ' SelectTab works by index here. nextTabNumber - 1 equals the index of the page just added
+        ' only while nextTabNumber matches TabPages.Count + 1.
+        TabControl11.SelectTab(nextTabNumber - 1)
         w.Name = "WebBrowsing"
         w.Dock = DockStyle.Fill
         ' Every tab holds its WebBrowser as control 0. All handlers fetch the browser through
         ' Controls.Item(0), so nothing may be added to a tab page ahead of it.
         TabControl11.SelectedTab.Controls.Add(w) 'new code code add new tab
-        q = q + 1
+        nextTabNumber = nextTabNumber + 1
 
         AddHandler w.DocumentCompleted, AddressOf Me.Done
 
@@ -216,12 +217,12 @@ Public Class Form1
         Dim w As New WebBrowser
         w.IsWebBrowserContextMenuEnabled = False
         w.ContextMenuStrip = Me.ContextMenuStrip1
-        TabControl11.TabPages.Add(q, "Tab " & q)
-        TabControl11.SelectTab(q - 1)
+        TabControl11.TabPages.Add(nextTabNumber, "Tab " & nextTabNumber)
+        TabControl11.SelectTab(nextTabNumber - 1)
         w.Name = "WebBrowsing"
         w.Dock = DockStyle.Fill
         TabControl11.SelectedTab.Controls.Add(w) 'new code code add new tab
-        q = q + 1
+        nextTabNumber = nextTabNumber + 1
         AddHandler w.DocumentCompleted, AddressOf Me.Done
         Dim wb As WebBrowser = DirectCast(TabControl11.SelectedTab.Controls.Item(0), WebBrowser)
         ' GoHome opens the WebBrowser control's own home page, not favoritepage, so new tabs and
@@ -236,13 +237,13 @@ Public Class Form1
     End Sub
 
     Public Sub TabControl11_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl11.DoubleClick
-        ' The last remaining tab is never removed. After a removal, the last tab is selected and q
-        ' is decremented to keep it matching the count.
+        ' The last remaining tab is never removed. After a removal, the last tab is selected and
+        ' nextTabNumber is decremented to keep it matching the count.
         If Me.TabControl11.TabPages.Count = 1 Then
         Else
             Me.TabControl11.SelectedTab.Dispose()
             Me.TabControl11.SelectTab(TabControl11.TabPages.Count - 1)
-            q = q - 1
+            nextTabNumber = nextTabNumber - 1
 
         End If
     End Sub
@@ -256,7 +257,7 @@ Public Class Form1
         Else
             Me.TabControl11.SelectedTab.Dispose()
             Me.TabControl11.SelectTab(TabControl11.TabPages.Count - 1)
-            q = q - 1
+            nextTabNumber = nextTabNumber - 1
         End If
     End Sub
 
@@ -311,7 +312,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbutton.Click
+    Private Sub rbutton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbutton.Click
         Dim wb As WebBrowser = DirectCast(TabControl11.SelectedTab.Controls.Item(0), WebBrowser)
         wb.Navigate(favoritepage)
     End Sub
@@ -320,7 +321,7 @@ Public Class Form1
     ''' These names must match the designer items exactly. An item with no matching block leaves the
     ''' previous prefix and suffix in place.
     ''' </summary>
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchProvider.SelectedIndexChanged
+    Private Sub SearchProvider_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchProvider.SelectedIndexChanged
         If SearchProvider.SelectedItem = "Google" Then
             searchpro = "http://www.google.com/search?hl=en&source=hp&q="
             searchproend = "&aq=f&aqi=g10&aql=&oq="
@@ -500,8 +501,8 @@ Public Class Form1
         doc = New XmlDocument
 
         ' this is the root element  
-        Dim memos_node As XmlElement
-        memos_node = doc.CreateElement("Favorites") 'this is the root node of our xml file
+        Dim favorites_node As XmlElement
+        favorites_node = doc.CreateElement("Favorites") 'this is the root node of our xml file
         ' node to hold each favorite element.  
         Dim fav_node As XmlElement
 
@@ -524,10 +525,10 @@ Public Class Form1
 
             End With
 
-            memos_node.AppendChild(fav_node) 'add to a branch to the root node
+            favorites_node.AppendChild(fav_node) 'add to a branch to the root node
         Next
 
-        doc.AppendChild(memos_node) 'add the branch node to the root node
+        doc.AppendChild(favorites_node) 'add the branch node to the root node
         ' The whole file at filename is rewritten from _favs. Entries not in the list are not
         ' kept. Its folder is created on the first save.
         Directory.CreateDirectory(Path.GetDirectoryName(filename))
@@ -545,7 +546,7 @@ Public Class Form1
 
     Public Sub ReadXML()
         Dim node As XmlNode
-        Dim memos_node As XmlNodeList
+        Dim favorite_nodes As XmlNodeList
 
         Dim doc As XmlDocument = New XmlDocument
         exists = My.Computer.FileSystem.FileExists(filename)
@@ -555,18 +556,18 @@ Public Class Form1
         ' so callers must clear _favs first, as cleanup does.
         If exists = True Then 'load favorites to the list and to the active document
             doc.Load(filename)
-            memos_node = doc.SelectNodes("/Favorites/Favorite")
-            For Each node In memos_node
+            favorite_nodes = doc.SelectNodes("/Favorites/Favorite")
+            For Each node In favorite_nodes
                 ' Children are read by position, not by name: 0 is WebPage, 1 is WebPageTitle, 2
                 ' is WebPageFolder, the order ConvertToXML appends them. Reordering the appends in
                 ' ConvertToXML breaks this and LoadFavorites.
-                Dim strTitle As String = node.ChildNodes.Item(2).InnerText
-                Dim strTime As String = node.ChildNodes.Item(1).InnerText
-                Dim strName As String = node.ChildNodes.Item(0).InnerText
+                Dim strFolder As String = node.ChildNodes.Item(2).InnerText
+                Dim strTitle As String = node.ChildNodes.Item(1).InnerText
+                Dim strPage As String = node.ChildNodes.Item(0).InnerText
                 Dim favs As New Favorites
-                favs.webpage = strName
-                favs.webpagetitle = strTime
-                favs.webpageFolder = strTitle
+                favs.webpage = strPage
+                favs.webpagetitle = strTitle
+                favs.webpageFolder = strFolder
                 _favs.Add(favs)
             Next
         End If
@@ -576,7 +577,7 @@ Public Class Form1
     Public Sub LoadFavorites()
         FavTreeView.Nodes.Clear()
         Dim node As XmlNode
-        Dim memos_node As XmlNodeList
+        Dim favorite_nodes As XmlNodeList
 
         Dim doc As XmlDocument = New XmlDocument
         exists = My.Computer.FileSystem.FileExists(filename)
@@ -586,10 +587,10 @@ Public Class Form1
 
         ' If the file does not exist, doc stays empty and no Favorite nodes are found, so the tree
         ' stays empty.
-        memos_node = doc.SelectNodes("/Favorites/Favorite")
+        favorite_nodes = doc.SelectNodes("/Favorites/Favorite")
         ' The first pass creates one root node per folder. The folder name is the node key, so
         ' ContainsKey skips folders already added.
-        For Each node In memos_node  'this is to create our folders - dont create those with the same name: hidden or have yet to be created
+        For Each node In favorite_nodes  'this is to create our folders - dont create those with the same name: hidden or have yet to be created
 
             Dim strFolder As String = node.ChildNodes.Item(2).InnerText 'read the folder
             Dim tn As New TreeNode()
@@ -612,16 +613,16 @@ Public Class Form1
 
 
         'this code creates our favorites
-        For Each node In memos_node
+        For Each node In favorite_nodes
             Dim strFolder As String = node.ChildNodes.Item(2).InnerText
-            Dim strTime As String = node.ChildNodes.Item(1).InnerText
+            Dim strTitle As String = node.ChildNodes.Item(1).InnerText
             ' create a treenode for each element in the XML file.  
             If hidden = True AndAlso strFolder = "Hidden" Then 'create file, iterate through and locate and set it to ignore hidden (used in wndproc
             Else
                 Dim tn2 As New TreeNode()
-                tn2.Name = strTime
-                tn2.Text = strTime
-                tn2.Tag = strTime
+                tn2.Name = strTitle
+                tn2.Text = strTitle
+                tn2.Tag = strTitle
                 tn2.ImageIndex = 1
                 ' Nodes(strFolder) looks up by the Name key set in the first pass, so both passes
                 ' must run in this order.
@@ -768,8 +769,8 @@ Public Class Form1
             Dim webaddress As String
             webaddress = query.DescendantNodes.First.ToString()
             webaddress = webaddress.Remove(0, 9)
-            Dim webaddress2 As Integer = webaddress.Count - 10
-            webaddress = webaddress.Remove(webaddress2, 10)
+            Dim endTagStart As Integer = webaddress.Count - 10
+            webaddress = webaddress.Remove(endTagStart, 10)
             ' The element's text is still escaped as XML (an ampersand reads "&amp;"), so it is decoded.
             webaddress = System.Net.WebUtility.HtmlDecode(webaddress)
             DirectCast(TabControl11.SelectedTab.Controls.Item(0), WebBrowser).Navigate(webaddress)
@@ -895,12 +896,12 @@ Public Class Form1
 
     Private Sub PasteLinkToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteLinkToolStripMenuItem.Click
         'paste the clipboard text into the element under the mouse
-        Dim temp1 As Object = Ele.DomElement
+        Dim domElement As Object = Ele.DomElement
         Dim str As String
         str = Clipboard.GetText()
         ' The value is set through late binding on the DOM object, so the text lands in whatever
         ' input the element is.
-        temp1.value = str
+        domElement.value = str
     End Sub
 
     Private Sub CopyLinkToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyLinkToolStripMenuItem.Click
@@ -958,7 +959,7 @@ Public Class Form1
             Else
                 Me.TabControl11.SelectedTab.Dispose()
                 Me.TabControl11.SelectTab(TabControl11.TabPages.Count - 1)
-                q = q - 1
+                nextTabNumber = nextTabNumber - 1
             End If
         Catch
             MsgBox("Cannot close last tab", MsgBoxStyle.Information, "Information")
